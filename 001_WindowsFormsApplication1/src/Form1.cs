@@ -75,12 +75,12 @@ namespace WindowsFormsApplication1
             // The first and last output cells are pinned to 4000 and 20000; any click in the grid
             // resets one of them if it was edited away, and only one per click because of the
             // return.
-            if (Convert.ToInt32(dataGridView1.Rows[0].Cells[1].Value) !=4000)
+            if (Convert.ToDouble(dataGridView1.Rows[0].Cells[1].Value) !=4000)
             {
                 dataGridView1.Rows[0].Cells[1].Value = 4000;
                 return;
             }
-            if (Convert.ToInt32(dataGridView1.Rows[dataGridView1.Rows.Count - 1].Cells[1].Value) !=20000)
+            if (Convert.ToDouble(dataGridView1.Rows[dataGridView1.Rows.Count - 1].Cells[1].Value) !=20000)
             {
                 dataGridView1.Rows[dataGridView1.Rows.Count - 1].Cells[1].Value = 20000;
                 return;

@@ -143,6 +143,10 @@ public class Form1Tests
             Assert.Equal(15000, grid.Rows[2].Cells[1].Value);
             Click(grid, 1, 0);
             Assert.Equal(20000, grid.Rows[2].Cells[1].Value);
+            // .NET keeps a fractional value typed into a cell as text (Mono refuses it, see README).
+            grid.Rows[0].Cells[1].Value = "4000.5";
+            Click(grid, 1, 0);
+            Assert.Equal(4000, grid.Rows[0].Cells[1].Value);
         }
     }
 
