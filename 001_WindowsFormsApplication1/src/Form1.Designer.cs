@@ -109,7 +109,7 @@ namespace WindowsFormsApplication1
             this.comboBoxK121InputType.Name = "comboBoxK121InputType";
             this.comboBoxK121InputType.Size = new System.Drawing.Size(180, 21);
             this.comboBoxK121InputType.TabIndex = 24;
-            this.comboBoxK121InputType.SelectedIndexChanged += new System.EventHandler(this.comboBox1_SelectedIndexChanged);
+            this.comboBoxK121InputType.SelectedIndexChanged += new System.EventHandler(this.comboBoxK121InputType_SelectedIndexChanged);
             // 
             // numericUpDownPointNr
             // 

@@ -209,7 +209,7 @@ namespace WindowsFormsApplication1
         /// <summary>
         /// This only relabels; switching type does not re-clamp values already in the grid.
         /// </summary>
-        private void comboBox1_SelectedIndexChanged(object sender, EventArgs e)
+        private void comboBoxK121InputType_SelectedIndexChanged(object sender, EventArgs e)
         {
             if (comboBoxK121InputType.SelectedIndex == 0)
             {
