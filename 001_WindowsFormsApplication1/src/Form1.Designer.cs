@@ -37,7 +37,7 @@ namespace WindowsFormsApplication1
             this.numericUpDownPointNr = new System.Windows.Forms.NumericUpDown();
             this.labelPointNR = new System.Windows.Forms.Label();
             this.K121Input = new System.Windows.Forms.DataGridViewTextBoxColumn();
-            this.Display = new System.Windows.Forms.DataGridViewTextBoxColumn();
+            this.K121Output = new System.Windows.Forms.DataGridViewTextBoxColumn();
             ((System.ComponentModel.ISupportInitialize)(this.dataGridView1)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.numericUpDownPointNr)).BeginInit();
             this.SuspendLayout();
@@ -59,7 +59,7 @@ namespace WindowsFormsApplication1
             this.dataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize;
             this.dataGridView1.Columns.AddRange(new System.Windows.Forms.DataGridViewColumn[] {
             this.K121Input,
-            this.Display});
+            this.K121Output});
             this.dataGridView1.Location = new System.Drawing.Point(74, 140);
             this.dataGridView1.Name = "dataGridView1";
             this.dataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect;
@@ -147,10 +147,10 @@ namespace WindowsFormsApplication1
             this.K121Input.HeaderText = "TDUNI/TXUNI Input";
             this.K121Input.Name = "K121Input";
             // 
-            // Display
+            // K121Output
             // 
-            this.Display.HeaderText = "TDUNI/TXUNI Output";
-            this.Display.Name = "Display";
+            this.K121Output.HeaderText = "TDUNI/TXUNI Output";
+            this.K121Output.Name = "K121Output";
             // 
             // Form1
             // 
@@ -185,6 +185,6 @@ namespace WindowsFormsApplication1
         private System.Windows.Forms.NumericUpDown numericUpDownPointNr;
         private System.Windows.Forms.Label labelPointNR;
         private System.Windows.Forms.DataGridViewTextBoxColumn K121Input;
-        private System.Windows.Forms.DataGridViewTextBoxColumn Display;
+        private System.Windows.Forms.DataGridViewTextBoxColumn K121Output;
     }
 }
