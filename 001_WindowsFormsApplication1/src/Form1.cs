@@ -261,14 +261,14 @@ namespace WindowsFormsApplication1
             rows = dataGridView1.Rows.Count-1;
             // Header line: the count written is one less than the number of grid rows, e.g. a
             // 5-point table gives "4,1,0".
-            list.Add( Convert.ToString(rows) + "," + Convert.ToString(1) + "," + Convert.ToString(0));
+            list.Add( Convert.ToString(rows) + ",1,0");
             list.Add("1");
          
             foreach (DataGridViewRow row in dataGridView1.Rows)
             {
                 // One line per grid row as "input;output;1", e.g. "0;4000;1"; every row is
                 // written, including the first and last.
-                list.Add(Convert.ToString(row.Cells[0].Value) + ";" + Convert.ToString(row.Cells[1].Value) + ";" + Convert.ToString(1));
+                list.Add(Convert.ToString(row.Cells[0].Value) + ";" + Convert.ToString(row.Cells[1].Value) + ";1");
             }
      
 
